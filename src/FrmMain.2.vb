@@ -667,7 +667,7 @@ Partial Public Class FrmMain
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
     End Sub
 
-    Private Sub FrmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         DataGridView1.Width = Me.Width - 25
         DataGridView1.Height = Me.Height - 185
     End Sub

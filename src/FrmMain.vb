@@ -81,7 +81,7 @@ Partial Public Class FrmMain
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
     End Sub
     '******************************************************
-    Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PathSet()
         DateTimePicker1.Value = Date.Today
         AddByoutyou()           '病棟登録

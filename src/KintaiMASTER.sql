@@ -1,0 +1,1 @@
+CREATE TABLE M_WARD (Ward_Code TEXT, Ward_NameK TEXT);
