@@ -292,19 +292,19 @@ Partial Public Class FrmMain
             ' This keeps the date and weekday header row in view while rows scroll.
             .Rows(0).Frozen = True              '行2　1
             .ColumnHeadersHeight = 20
-            ' Column 0 and column 3 (the staff code) are hidden by zero width. Column 3 is still
-            ' read by the lookup in Button6_Click.
-            .Columns(0).Width = 0
+            ' Column 0 and column 3 (the staff code) are narrowed to their minimum width, the
+            ' narrowest a column takes. Column 3 is still read by the lookup in Button6_Click.
+            .Columns(0).Width = .Columns(0).MinimumWidth
             .Columns(1).Width = 20      ' 30行
             .Columns(2).Width = 110     ' 名
-            .Columns(3).Width = 0       ' 30コード
+            .Columns(3).Width = .Columns(3).MinimumWidth       ' 30コード
             .Columns(4).Width = 20      ' 30種
             For i = 5 To 44             ' 5から34 1ヶ月
                 .Columns(i).Width = 25  ' 本来は43
             Next
-            ' Columns 45 to 49 are spare and hidden.
+            ' Columns 45 to 49 are spare and narrowed to their minimum width.
             For i = 45 To .Columns.Count - 1                                    ' 予備  0->1
-                .Columns(i).Width = 0
+                .Columns(i).Width = .Columns(i).MinimumWidth
             Next
             .RowHeadersWidth = 20   '30   '' 1
             .Rows(0).Height = 36        ' 1
