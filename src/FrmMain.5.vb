@@ -112,8 +112,8 @@ Partial Public Class FrmMain
 
         pen1 = New Pen(Color.Black, 0.2)
 
-        font1 = New Font("ＭＳ ゴシック", 8)
-        font2 = New Font("ＭＳ ゴシック", 12)
+        font1 = New Font("ＭＳ ゴシック", 8 * 25.4! / 72)    ' 8 pt（ワールド座標は mm）
+        font2 = New Font("ＭＳ ゴシック", 12 * 25.4! / 72)    ' 12 pt（ワールド座標は mm）
         brush1 = Brushes.Black
 
         Dim intArry(3) As Integer
@@ -121,7 +121,11 @@ Partial Public Class FrmMain
 
 
         ' From here on, all coordinates are in millimetres on the A4 landscape page.
-        g.PageUnit = GraphicsUnit.Millimeter
+        ' Millimetres are made by a world transform over points, because Mono's DrawString
+        ' ignores a millimetre PageUnit and would place the text in points. The transform is
+        ' set, not multiplied, as Mono hands the same Graphics to every page.
+        g.PageUnit = GraphicsUnit.Point
+        g.Transform = New Drawing2D.Matrix(72 / 25.4!, 0, 0, 72 / 25.4!, 0, 0)
         If gstrLicence = "00" Then
             g.DrawString("【評価版です。】", font2, Brushes.Black, 10, 10)
         End If
@@ -353,7 +357,6 @@ Partial Public Class FrmMain
         ' The counter is advanced once per page. The print controller calls this handler again
         ' while HasMorePages is True.
         curPageNumber = curPageNumber + 1
-        g.Dispose()
     End Sub
 
 #End Region

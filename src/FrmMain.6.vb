@@ -149,13 +149,17 @@ Partial Public Class FrmMain
         objG = e.Graphics
 
         Dim objPEN As New Pen(Drawing.Color.Black, 0.2F)       '罫線の太さ 0.2mm
-        Dim objHFont As New Font("ＭＳ ゴシック", 8)
-        Dim objHFontTitle As New Font("ＭＳ ゴシック", 12)
+        Dim objHFont As New Font("ＭＳ ゴシック", 8 * 25.4! / 72)    ' 8 pt（ワールド座標は mm）
+        Dim objHFontTitle As New Font("ＭＳ ゴシック", 12 * 25.4! / 72)    ' 12 pt（ワールド座標は mm）
 
         Dim objHBrush As Brush = Brushes.Black
         Dim intStRow(3), intEdRow(3) As Integer                        '各ページの開始行、終了行
 
-        objG.PageUnit = GraphicsUnit.Millimeter
+        ' Millimetres are made by a world transform over points, because Mono's DrawString
+        ' ignores a millimetre PageUnit and would place the text in points. The transform is
+        ' set, not multiplied, as Mono hands the same Graphics to every page.
+        objG.PageUnit = GraphicsUnit.Point
+        objG.Transform = New Drawing2D.Matrix(72 / 25.4!, 0, 0, 72 / 25.4!, 0, 0)
 
         'ヘッダー部分
         If gstrLicence = "00" Then
@@ -424,7 +428,6 @@ Partial Public Class FrmMain
         End If
 
         curPageNumber = curPageNumber + 1
-        objG.Dispose()
     End Sub
 #End Region
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
