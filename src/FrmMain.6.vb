@@ -491,7 +491,12 @@ Partial Public Class FrmMain
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         'クリックされた時に呼ばれるメソッド
         'クリックされたリンクのURLを開く
-        System.Diagnostics.Process.Start(LinkLabel1.Links(0).LinkData.ToString())
+        Try
+            System.Diagnostics.Process.Start(LinkLabel1.Links(0).LinkData.ToString())
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono does not hand a URL to the desktop's opener itself, so it is asked directly.
+            System.Diagnostics.Process.Start("xdg-open", LinkLabel1.Links(0).LinkData.ToString())
+        End Try
     End Sub
 
 End Class
