@@ -4,7 +4,7 @@ Imports LanreRia
 '印刷（Button15）と 印刷(予実集約)（Button17）：FrmPrinter で CUPS の PDF キューを選ぶ
 Public Class PrintTests
 
-    Private ReadOnly PdfDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+    Private ReadOnly PdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
     Private Function ChoosePrinter(ByVal name As String) As Func(Of Form, Boolean)
         Return Function(dlg)
