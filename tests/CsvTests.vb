@@ -28,15 +28,6 @@ Public Class CsvTests
         Return String.Join("", Enumerable.Range(0, last + 1).Select(Function(c) Split(f.DataGridView1(c, row).Value & "", vbCr)(0) & ","))
     End Function
 
-    Private Function RosterWithCodes() As FrmMain
-        SampleDatabase()
-        Dim f = Search(ShowMain(), #5/1/2026#, "W1")
-        Enter(f, f.RadioButton11, 9, 4)                '山田 予 5日 A
-        Enter(f, f.RadioButton1, 10, 4)                '山田 予 6日 -
-        Enter(f, f.RadioButton6, 10, 5)                '山田 実 6日 X
-        Return f
-    End Function
-
     <Fact>
     Public Sub MonthCsvWritesGridRows()
         Using f = RosterWithCodes()

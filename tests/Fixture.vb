@@ -53,6 +53,21 @@ Public Module Fixture
         Return dir
     End Function
 
+    '2026年5月の W1 の勤務表に、山田の 予 5日 A・6日 -、実 6日 X を入れる（moreNurses 人の「他」が先に並ぶ）
+    Public Function RosterWithCodes(Optional ByVal moreNurses As Integer = 0) As FrmMain
+        Dim dir = SampleDatabase()
+        For i = 1 To moreNurses
+            Sql(dir & "KintaiTRANS.mdb", "INSERT INTO M_Operator VALUES('M" & i & "','看護師" & i & "','他','W1'," & i & ")")
+        Next
+        Dim f = Search(ShowMain(), #5/1/2026#, "W1")
+        Dim row = 4 + 2 * moreNurses
+        Enter(f, f.RadioButton11, 9, row)
+        Enter(f, f.RadioButton1, 10, row)
+        Enter(f, f.RadioButton6, 10, row + 1)
+        f.TabControl1.SelectedTab = f.TabPage5
+        Return f
+    End Function
+
     'プログラムと同じく FrmMain を作って表示する（Load が走る）
     Public Function ShowMain() As FrmMain
         Dim f As New FrmMain

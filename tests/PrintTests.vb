@@ -6,11 +6,13 @@ Public Class PrintTests
 
     Private ReadOnly PdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
+    'FrmPrinter でプリンターを選んで OK（Nothing：選ばずに OK）
     Private Function ChoosePrinter(ByVal name As String) As Func(Of Form, Boolean)
         Return Function(dlg)
                    Dim p = TryCast(dlg, FrmPrinter)
                    If p Is Nothing Then Return False
                    p.ComboBox1.SelectedItem = name
+                   If name Is Nothing Then p.ComboBox1.SelectedIndex = -1
                    p.Button1.PerformClick()
                    Return True
                End Function
@@ -42,18 +44,6 @@ Public Class PrintTests
         Return Directory.GetFiles(PdfDir, "*.pdf").Where(Function(p) File.GetLastWriteTime(p) > since).ToArray()
     End Function
 
-    Private Function RosterWithCodes(Optional ByVal moreNurses As Integer = 0) As FrmMain
-        Dim dir = SampleDatabase()
-        For i = 1 To moreNurses
-            Sql(dir & "KintaiTRANS.mdb", "INSERT INTO M_Operator VALUES('M" & i & "','看護師" & i & "','他','W1'," & i & ")")
-        Next
-        Dim f = Search(ShowMain(), #5/1/2026#, "W1")
-        Enter(f, f.RadioButton11, 9, 4)                '山田 予 5日 A
-        Enter(f, f.RadioButton6, 10, 5)                '山田 実 6日 X
-        f.TabControl1.SelectedTab = f.TabPage5
-        Return f
-    End Function
-
     <Fact>
     Public Sub PrintWritesRosterPage()
         Using f = RosterWithCodes()
@@ -61,7 +51,7 @@ Public Class PrintTests
             Assert.Contains("【評価版です。】", text)
             Assert.Contains("2026年05月病棟W1", text)
             Assert.Contains("院長看護部長師長", text)
-            Assert.Contains("山田花子予A", text)
+            Assert.Contains("山田花子予A-", text)
             Assert.Contains("実X", text)
             Assert.Equal(1, text.Split(ChrW(12)).Count(Function(p) p.Trim() <> ""))
         End Using
@@ -92,13 +82,7 @@ Public Class PrintTests
         Using f = RosterWithCodes()
             Dim start = Date.Now.AddSeconds(-1)
             Assert.Empty(Dialogs(Sub() Click(f.Button15), Function(dlg) False).Skip(1))
-            Dim seen = Dialogs(Sub() Click(f.Button17), Function(dlg)
-                                                             Dim p = TryCast(dlg, FrmPrinter)
-                                                             If p Is Nothing Then Return False
-                                                             p.ComboBox1.SelectedIndex = -1
-                                                             p.Button1.PerformClick()
-                                                             Return True
-                                                         End Function)
+            Dim seen = Dialogs(Sub() Click(f.Button17), ChoosePrinter(Nothing))
             Assert.Contains("プリンターを選択して下さい。", String.Join("", seen))
             Threading.Thread.Sleep(3000)
             Assert.Empty(PdfFiles(start))
