@@ -88,6 +88,9 @@ Public Class Form2
 
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
+            Exit Sub
+        Finally
+            Odb.Close()
         End Try
         Me.Button2.BackColor = Drawing.Color.GreenYellow        '登録ボタンの色を変える
 
@@ -234,7 +237,7 @@ Public Class Form2
         ComboBox2.Text = ListView1.SelectedItems(0).SubItems(3).Text & ""        '病棟
         TextBox3.Text = ListView1.SelectedItems(0).SubItems(4).Text & ""         '表示順
 
-        ' Gray marks fields loaded from the list. After a save attempt Button2_Click sets the
+        ' Gray marks fields loaded from the list. After a successful save Button2_Click sets the
         ' button to green-yellow.
         Me.Button2.BackColor = Drawing.Color.LightGray            '登録ボタンの色を変える
     End Sub
@@ -336,6 +339,9 @@ Public Class Form2
             Odb.Close()
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
+            Exit Sub
+        Finally
+            Odb.Close()
         End Try
         MsgBox("削除しました。")
 

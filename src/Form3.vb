@@ -88,6 +88,9 @@ Public Class Form3
             Odb.Close()
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
+            Exit Sub
+        Finally
+            Odb.Close()
         End Try
         Me.Button2.BackColor = Drawing.Color.GreenYellow        '登録ボタンの色を変える
         AddByoutyou()
@@ -112,6 +115,8 @@ Public Class Form3
             Odb.Close()
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
+        Finally
+            Odb.Close()
         End Try
         AddByoutyou()
     End Sub

@@ -72,6 +72,11 @@ Public Class Form2Tests
             f.TextBox1.Text = "N002"
             Dim seen = Dialogs(Sub() Click(f.Button4))
             Assert.Contains("削除しました。", String.Join("", seen))
+            IO.File.Move(dir & "KintaiTRANS.mdb", dir & "KintaiTRANS.bak")     '開けないときは削除したと言わない
+            seen = Dialogs(Sub() Click(f.Button4))
+            IO.File.Move(dir & "KintaiTRANS.bak", dir & "KintaiTRANS.mdb")
+            Assert.Contains("SQLアクセスエラー", String.Join("", seen))
+            Assert.DoesNotContain("削除しました。", String.Join("", seen))
             Click(f.Button5)
         End Using
         Assert.Equal("N001|N003", Query(dir & "KintaiTRANS.mdb", "SELECT Operator_Code FROM M_Operator ORDER BY Operator_Code"))
