@@ -181,7 +181,10 @@ Partial Public Class FrmMain
             cn.Close()
 
         Catch ex As Exception
-            MessageBox.Show("SQLアクセスエラー")
+            MessageBox.Show("SQLアクセスエラー" & vbCrLf & ex.Message)
+            Exit Sub
+        Finally
+            cn.Close()
         End Try
         Button8.BackColor = Color.GreenYellow
     End Sub
@@ -282,8 +285,8 @@ Partial Public Class FrmMain
         'DataGridView1内の列の集計処理
         SetcolGoukei()
 
-        ' Any click marks the row as unsaved (white). Button8_Click sets GreenYellow after its
-        ' save attempt.
+        ' Any click marks the row as unsaved (white). Button8_Click sets GreenYellow once the
+        ' save succeeds.
         Button8.BackColor = Color.White
 
 
@@ -433,7 +436,7 @@ Partial Public Class FrmMain
     Private Sub RadioButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.Click
         If RadioButton6.Checked = True Then
             TextBox2.Text = RadioButton6.Text & ""
-            TextBox2.ForeColor = RadioButton36.ForeColor
+            TextBox2.ForeColor = RadioButton6.ForeColor
             TextBox3.Text = ""
         End If
     End Sub
@@ -441,7 +444,7 @@ Partial Public Class FrmMain
     Private Sub RadioButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton7.Click
         If RadioButton7.Checked = True Then
             TextBox2.Text = RadioButton7.Text & ""
-            TextBox2.ForeColor = RadioButton37.ForeColor
+            TextBox2.ForeColor = RadioButton7.ForeColor
             TextBox3.Text = ""
         End If
     End Sub
