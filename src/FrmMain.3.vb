@@ -64,9 +64,10 @@ Partial Public Class FrmMain
                     i1(5) = i1(3)
                     If Len(i1(4)) >= 1 Then
                         i1(5) = i1(4)
-                        ' A change is counted whenever the two rows differ, including when the
-                        ' first row is empty and the second is not.
-                        If i1(3) <> i1(4) Then
+                        ' A change is counted whenever a nurse's 予 and 実 rows differ, including
+                        ' when the first row is empty and the second is not. Pairs of summary rows
+                        ' are not a nurse's and are never counted.
+                        If i1(3) <> i1(4) And DataGridView1(4, I).Value & "" = "予" Then
                             GKAISU(58) = GKAISU(58) + 1
                         End If
                     End If

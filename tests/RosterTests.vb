@@ -155,6 +155,7 @@ Public Class RosterTests
             Enter(f, f.RadioButton4, 10, Sato)             '早出(ハ)
             Assert.Equal({"2", "1", "1", "", ""}, {Cell(f, 9, Legend(3)), Cell(f, 9, Legend(4)), Cell(f, 9, Legend(5)), Cell(f, 9, Legend(6)), Cell(f, 9, Legend(7))})
             Assert.Equal("1", Cell(f, 10, Legend(5)))
+            Assert.Equal("", Cell(f, 9, Legend(16)))       '集計行どうしの差は変更ではない
         End Using
     End Sub
 
