@@ -156,14 +156,14 @@ Partial Public Class FrmMain
         intGouSu = stArray.GetUpperBound(0)
 
         Select Case intGouSu
-            Case Is <= 34
+            Case Is <= 35
                 intArry(1) = 0
                 intArry1(1) = intGouSu - 1
                 intArry(2) = 0
                 intArry1(2) = 0
                 intArry(3) = 0
                 intArry1(3) = 0
-            Case 35 To 66
+            Case 36 To 67
                 intArry(1) = 0
                 intArry1(1) = 34
                 intArry(2) = 35
@@ -357,6 +357,9 @@ Partial Public Class FrmMain
         ' The counter is advanced once per page. The print controller calls this handler again
         ' while HasMorePages is True.
         curPageNumber = curPageNumber + 1
+        pen1.Dispose()
+        font1.Dispose()
+        font2.Dispose()
     End Sub
 
 #End Region

@@ -185,7 +185,7 @@ Partial Public Class FrmMain
 
         '改行で行数を判断し、各ページの開始行・終了行を求める
         'カレント行がページの開始行と終了行の間だったら、表示
-        If LastRow <= 34 Then
+        If LastRow <= 35 Then
             'ページ1
             intStRow(1) = 0
             intEdRow(1) = LastRow - 1
@@ -193,7 +193,7 @@ Partial Public Class FrmMain
             intEdRow(2) = 0
             intStRow(3) = 0
             intEdRow(3) = 0
-        ElseIf LastRow >= 35 And LastRow <= 66 Then
+        ElseIf LastRow >= 36 And LastRow <= 67 Then
             'ページ2
             '2枚だけの場合は仮に改行があっても３ページはなし
             intStRow(1) = 0
@@ -428,6 +428,9 @@ Partial Public Class FrmMain
         End If
 
         curPageNumber = curPageNumber + 1
+        objPEN.Dispose()
+        objHFont.Dispose()
+        objHFontTitle.Dispose()
     End Sub
 #End Region
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
