@@ -84,7 +84,6 @@ Public Class Form2
                 cmd.Parameters.AddWithValue("@Key_Code", PCode)
                 cmd.ExecuteNonQuery()
             End If
-            Odb.Close()
 
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
@@ -336,7 +335,6 @@ Public Class Form2
             Odb.Open()
             myDataReader = cmd.ExecuteReader()
             myDataReader.Close()
-            Odb.Close()
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
             Exit Sub

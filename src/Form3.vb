@@ -85,7 +85,6 @@ Public Class Form3
             End If
             myDataReader.Close()
             cmd.ExecuteNonQuery()
-            Odb.Close()
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
             Exit Sub
@@ -112,7 +111,6 @@ Public Class Form3
             cmd.Parameters.AddWithValue("@Ward_Code", PCode)
             Odb.Open()
             cmd.ExecuteNonQuery()
-            Odb.Close()
         Catch ex As System.Exception
             MessageBox.Show("SQLアクセスエラー")
         Finally

@@ -178,8 +178,6 @@ Partial Public Class FrmMain
                 cmd.ExecuteNonQuery()
             End If
 
-            cn.Close()
-
         Catch ex As Exception
             MessageBox.Show("SQLアクセスエラー" & vbCrLf & ex.Message)
             Exit Sub
