@@ -7,10 +7,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-#Region "ページ番号保持用"
-
-#End Region
-
 #Region "印刷"
     Private Sub PrintDocument2_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
         Dim strArr(0 To 10) As String

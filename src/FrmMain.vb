@@ -28,12 +28,6 @@ Partial Public Class FrmMain
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
     Friend WithEvents Label5 As System.Windows.Forms.Label
 
-    '<<****************************************************************>>
-    '<<   P A R T   - 4 -                                              >>
-    '<<   Ver.PPP-O  ORS0206                                          >>
-    '<<                                                                >>
-    '<<****************************************************************>>
-
 #Region " *** 機能ボタン処理（移動，追加，挿入，編集，削除）　***"
 
     '******************************************************
