@@ -22,7 +22,7 @@ Public Class Form2
         Dim cmd As OleDbCommand = New OleDbCommand()            'OleDbCommand
         Dim myDataReader As OleDbDataReader
 
-        Dim strtbl, strPath As String
+        Dim strtbl As String
         Try
             '***********************************************************
             '***看護師マスター：M_Operator
@@ -33,7 +33,6 @@ Public Class Form2
             Select Case gstrDBCtg
                 Case "00"
                     '看護師マスター
-                    strPath = System.IO.Path.Combine(Application.StartupPath, "KintaiTrans.mdb")
                     Odb.ConnectionString = gstrKintaiTRANS
                 Case "02"
                     Odb.ConnectionString = gstrKintaiTRANS
@@ -136,7 +135,6 @@ Public Class Form2
                     Dim dTable As DataTable
 
                     Dim tbl As String
-                    Dim strPath As String
                     '***********************************************************
                     '***看護師マスター：M_Operator
                     '***********************************************************
@@ -144,7 +142,6 @@ Public Class Form2
                     Select Case gstrDBCtg
                         Case "00"
                             '看護師マスター
-                            strPath = System.IO.Path.Combine(Application.StartupPath, "KintaiTrans.mdb")
                             Odb.ConnectionString = gstrKintaiTRANS
                         Case "02"
                             Odb.ConnectionString = gstrKintaiTRANS
@@ -264,12 +261,10 @@ Public Class Form2
                     '***病棟マスター：M_WARD
                     '***********************************************************
                     Dim tbl As String
-                    Dim strPath As String
                     tbl = "M_WARD"
                     Select Case gstrDBCtg
                         Case "00"
                             '病棟マスター
-                            strPath = System.IO.Path.Combine(Application.StartupPath, "KintaiMASTER.mdb")
                             Odb.ConnectionString = gstrKintaiMASTER
                         Case "02"
                             Odb.ConnectionString = gstrKintaiMASTER
@@ -314,7 +309,7 @@ Public Class Form2
         Odb = New OleDbConnection()
         cmd = New OleDbCommand()
 
-        Dim strtbl, strPath As String
+        Dim strtbl As String
         Try
             '***********************************************************
             '***看護師マスター：M_Operator
@@ -323,7 +318,6 @@ Public Class Form2
             Select Case gstrDBCtg
                 Case "00"
                     '看護師マスター
-                    strPath = System.IO.Path.Combine(Application.StartupPath, "KintaiTrans.mdb")
                     Odb.ConnectionString = gstrKintaiTRANS
                 Case "02"
                     Odb.ConnectionString = gstrKintaiTRANS

@@ -275,7 +275,6 @@ Partial Public Class FrmMain
     Public Sub AddByoutyou()
         '
         Dim tableName As String
-        Dim Ward_Code As String
         Dim i As Integer
         Dim sa(10) As String
         '
@@ -290,7 +289,6 @@ Partial Public Class FrmMain
                     tableName = "M_WARD"
                     Select Case gstrDBCtg
                         Case "00"
-                            Ward_Code = IO.Path.Combine(Application.StartupPath, "KintaiMASTER.mdb")
                             connection.ConnectionString = gstrKintaiMASTER
                         Case "02"
                             connection.ConnectionString = gstrKintaiMASTER

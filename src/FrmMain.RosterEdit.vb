@@ -116,7 +116,6 @@ Partial Public Class FrmMain
             ' the catch shows the error message.
             Select Case gstrDBCtg
                 Case "00"
-                    Dim works As String = Path.Combine(Application.StartupPath, "KintaiTrans.mdb") 'フォルダを結合、ファイルパス生成用に整形
                     cn.ConnectionString = gstrKintaiTRANS
                 Case "02"
                     cn.ConnectionString = gstrKintaiTRANS

@@ -147,13 +147,11 @@ Partial Public Class FrmMain
                     Dim strTBL As String = "T_Kintai"
                     '
                     Dim strDataCtg As String
-                    Dim strMDB As String
                     strDataCtg = gstrDBCtg
                     ' Only categories "00" and "02" set a connection string. Any other value
                     ' leaves it empty and Fill fails.
                     Select Case strDataCtg
                         Case "00"
-                            strMDB = IO.Path.Combine(Application.StartupPath, "KintaiTrans.mdb")
                             dbc.ConnectionString = gstrKintaiTRANS
                         Case "02"
                             dbc.ConnectionString = gstrKintaiTRANS
@@ -511,7 +509,6 @@ Partial Public Class FrmMain
         '***** Dim
         Dim strDataCtg As String
         Dim strTBL As String
-        Dim strMDB As String
         '
         Dim strData() As String
         Dim strHtuki() As String
@@ -529,7 +526,6 @@ Partial Public Class FrmMain
                     strDataCtg = gstrDBCtg
                     Select Case strDataCtg
                         Case "00"
-                            strMDB = IO.Path.Combine(Application.StartupPath, "KintaiTrans.mdb")
                             dbc.ConnectionString = gstrKintaiTRANS
                         Case "02"
                             dbc.ConnectionString = gstrKintaiTRANS
