@@ -21,7 +21,6 @@ Partial Public Class FrmMain
 
         Dim objG As Graphics
 
-        Dim X As Integer
         Dim Y As Integer
         Dim strArr2() As String
         Dim stArr() As String
@@ -214,10 +213,10 @@ Partial Public Class FrmMain
         '呼出1回目処理（上半分）
         If curPageNumber = 1 Then
             For j = intStRow(1) To intEdRow(1)
-                X = 21 + 5 * j
+                Y = 21 + 5 * j
 
                 '罫線ヨコ
-                objG.DrawLine(objPEN, 6, X - 1, 20 + 263, X - 1)
+                objG.DrawLine(objPEN, 6, Y - 1, 283, Y - 1)
 
                 '転記する行を”、”で分割
                 strArr2 = Split(stArr(j), ",")
@@ -228,10 +227,7 @@ Partial Public Class FrmMain
                     Select Case i
                         Case 0
                             'X座標
-                            Select Case X
-                                Case Else
-                                    sX = 6
-                            End Select
+                            sX = 6
                         Case 1
                             sX = sX + 22
                         Case 34, 35, 36, 37, 38, 39, 40, 41
@@ -242,16 +238,16 @@ Partial Public Class FrmMain
                     strArr(2) = Replace(strArr2(i), vbCr, "")
                     strArr(2) = Replace(strArr(2), vbLf, "")
                     strArr(2) = Replace(strArr(2), vbCrLf, "")
-                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, X)
+                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, Y)
 
 
-                    objG.DrawLine(objPEN, sX, X - 1, sX, X + 4)
+                    objG.DrawLine(objPEN, sX, Y - 1, sX, Y + 4)
 
                 Next
-                objG.DrawLine(objPEN, sX + 7, X - 1, sX + 7, X + 4)
+                objG.DrawLine(objPEN, sX + 7, Y - 1, sX + 7, Y + 4)
             Next
 
-            objG.DrawLine(objPEN, 6, X + 4, 20 + 263, X + 4)
+            objG.DrawLine(objPEN, 6, Y + 4, 283, Y + 4)
             If intEdRow(2) = 0 Then
                 e.HasMorePages = False
             Else
@@ -261,10 +257,10 @@ Partial Public Class FrmMain
             '２回目
         ElseIf curPageNumber = 2 Then
             For j = 0 To 1
-                X = 21 + 5 * j
+                Y = 21 + 5 * j
 
                 '罫線ヨコ
-                objG.DrawLine(objPEN, 6, X - 1, 20 + 263, X - 1)
+                objG.DrawLine(objPEN, 6, Y - 1, 283, Y - 1)
 
                 '転記する行を”、”で分割
                 strArr2 = Split(stArr(j), ",")
@@ -275,10 +271,7 @@ Partial Public Class FrmMain
                     Select Case i
                         Case 0
                             'X座標
-                            Select Case X
-                                Case Else
-                                    sX = 6
-                            End Select
+                            sX = 6
                         Case 1
                             sX = sX + 22
                         Case 34, 35, 36, 37, 38, 39, 40, 41
@@ -289,20 +282,20 @@ Partial Public Class FrmMain
                     strArr(2) = Replace(strArr2(i), vbCr, "")
                     strArr(2) = Replace(strArr(2), vbLf, "")
                     strArr(2) = Replace(strArr(2), vbCrLf, "")
-                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, X)
+                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, Y)
 
 
-                    objG.DrawLine(objPEN, sX, X - 1, sX, X + 4)
+                    objG.DrawLine(objPEN, sX, Y - 1, sX, Y + 4)
 
                 Next
-                objG.DrawLine(objPEN, sX + 7, X - 1, sX + 7, X + 4)
+                objG.DrawLine(objPEN, sX + 7, Y - 1, sX + 7, Y + 4)
             Next
 
             For j = intStRow(2) To intEdRow(2)
-                X = 21 + 5 * (j - intStRow(2) + 2)  '２行目に2行分相当表記
+                Y = 21 + 5 * (j - intStRow(2) + 2)  '２行目に2行分相当表記
 
                 '罫線ヨコ
-                objG.DrawLine(objPEN, 6, X - 1, 20 + 263, X - 1)
+                objG.DrawLine(objPEN, 6, Y - 1, 283, Y - 1)
 
                 '転記する行を”、”で分割
                 strArr2 = Split(stArr(j), ",")
@@ -313,10 +306,7 @@ Partial Public Class FrmMain
                     Select Case i
                         Case 0
                             'X座標
-                            Select Case X
-                                Case Else
-                                    sX = 6
-                            End Select
+                            sX = 6
                         Case 1
                             sX = sX + 22
                         Case 34, 35, 36, 37, 38, 39, 40, 41
@@ -327,16 +317,16 @@ Partial Public Class FrmMain
                     strArr(2) = Replace(strArr2(i), vbCr, "")
                     strArr(2) = Replace(strArr(2), vbLf, "")
                     strArr(2) = Replace(strArr(2), vbCrLf, "")
-                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, X)
+                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, Y)
 
 
-                    objG.DrawLine(objPEN, sX, X - 1, sX, X + 4)
+                    objG.DrawLine(objPEN, sX, Y - 1, sX, Y + 4)
 
                 Next
-                objG.DrawLine(objPEN, sX + 7, X - 1, sX + 7, X + 4)
+                objG.DrawLine(objPEN, sX + 7, Y - 1, sX + 7, Y + 4)
             Next
 
-            objG.DrawLine(objPEN, 6, X + 4, 20 + 263, X + 4)
+            objG.DrawLine(objPEN, 6, Y + 4, 283, Y + 4)
             If intEdRow(3) = 0 Then
                 e.HasMorePages = False
             Else
@@ -344,10 +334,10 @@ Partial Public Class FrmMain
             End If
         ElseIf curPageNumber = 3 Then
             For j = 0 To 1
-                X = 21 + 5 * j
+                Y = 21 + 5 * j
 
                 '罫線ヨコ
-                objG.DrawLine(objPEN, 6, X - 1, 20 + 263, X - 1)
+                objG.DrawLine(objPEN, 6, Y - 1, 283, Y - 1)
 
                 '転記する行を”、”で分割
                 strArr2 = Split(stArr(j), ",")
@@ -358,10 +348,7 @@ Partial Public Class FrmMain
                     Select Case i
                         Case 0
                             'X座標
-                            Select Case X
-                                Case Else
-                                    sX = 6
-                            End Select
+                            sX = 6
                         Case 1
                             sX = sX + 22
                         Case 34, 35, 36, 37, 38, 39, 40, 41
@@ -372,20 +359,20 @@ Partial Public Class FrmMain
                     strArr(2) = Replace(strArr2(i), vbCr, "")
                     strArr(2) = Replace(strArr(2), vbLf, "")
                     strArr(2) = Replace(strArr(2), vbCrLf, "")
-                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, X)
+                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, Y)
 
 
-                    objG.DrawLine(objPEN, sX, X - 1, sX, X + 4)
+                    objG.DrawLine(objPEN, sX, Y - 1, sX, Y + 4)
 
                 Next
-                objG.DrawLine(objPEN, sX + 7, X - 1, sX + 7, X + 4)
+                objG.DrawLine(objPEN, sX + 7, Y - 1, sX + 7, Y + 4)
             Next
 
             For j = intStRow(3) To intEdRow(3)
-                X = 21 + 5 * (j - intStRow(3) + 2)  '２行目に2行分相当表記
+                Y = 21 + 5 * (j - intStRow(3) + 2)  '２行目に2行分相当表記
 
                 '罫線ヨコ
-                objG.DrawLine(objPEN, 6, X - 1, 20 + 263, X - 1)
+                objG.DrawLine(objPEN, 6, Y - 1, 283, Y - 1)
 
                 '転記する行を”、”で分割
                 strArr2 = Split(stArr(j), ",")
@@ -396,10 +383,7 @@ Partial Public Class FrmMain
                     Select Case i
                         Case 0
                             'X座標
-                            Select Case X
-                                Case Else
-                                    sX = 6
-                            End Select
+                            sX = 6
                         Case 1
                             sX = sX + 22
                         Case 34, 35, 36, 37, 38, 39, 40, 41
@@ -410,16 +394,16 @@ Partial Public Class FrmMain
                     strArr(2) = Replace(strArr2(i), vbCr, "")
                     strArr(2) = Replace(strArr(2), vbLf, "")
                     strArr(2) = Replace(strArr(2), vbCrLf, "")
-                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, X)
+                    objG.DrawString(strArr(2), objHFont, Brushes.Black, sX, Y)
 
 
-                    objG.DrawLine(objPEN, sX, X - 1, sX, X + 4)
+                    objG.DrawLine(objPEN, sX, Y - 1, sX, Y + 4)
 
                 Next
-                objG.DrawLine(objPEN, sX + 7, X - 1, sX + 7, X + 4)
+                objG.DrawLine(objPEN, sX + 7, Y - 1, sX + 7, Y + 4)
             Next
 
-            objG.DrawLine(objPEN, 6, X + 4, 20 + 263, X + 4)
+            objG.DrawLine(objPEN, 6, Y + 4, 283, Y + 4)
             e.HasMorePages = False
         End If
 
