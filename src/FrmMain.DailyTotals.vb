@@ -53,12 +53,12 @@ Partial Public Class FrmMain
                     ' cell. Element 0 is the cell's first line only, so any notes on later lines
                     ' never affect the count.
                     i1(1) = DataGridView1(Kai, I).Value & vbCrLf
-                    Dim yourArray As String()
+                    Dim strLines As String()
                     i1(2) = DataGridView1(Kai, I + 1).Value & vbCrLf
-                    yourArray = Split(i1(1), vbCrLf)
-                    i1(3) = yourArray(0)
-                    yourArray = Split(i1(2), vbCrLf)
-                    i1(4) = yourArray(0)
+                    strLines = Split(i1(1), vbCrLf)
+                    i1(3) = strLines(0)
+                    strLines = Split(i1(2), vbCrLf)
+                    i1(4) = strLines(0)
                     ' A non-empty second row replaces the first-row code, and that replacement is
                     ' what gets counted.
                     i1(5) = i1(3)
@@ -374,7 +374,7 @@ Partial Public Class FrmMain
                             ' gives 5, and so on up to j = 15, which gives 57. The loops for rows
                             ' "05" to "07" use the 準, 助 and 他 slots the same way.
                             For j = 1 To 15
-                                N1 = N1 + GKYUKYU((2 * 2 * j) - 3)
+                                N1 = N1 + GKYUKYU((4 * j) - 3)
                             Next
                             N2 = CStr(N1)
                             If N2 = "0" Then
@@ -384,7 +384,7 @@ Partial Public Class FrmMain
                         Case "05"
                             N1 = 0
                             For j = 1 To 15
-                                N1 = N1 + GKYUKYU((2 * 2 * j) - 2)
+                                N1 = N1 + GKYUKYU((4 * j) - 2)
                             Next
                             N2 = CStr(N1)
                             If N2 = "0" Then
@@ -394,7 +394,7 @@ Partial Public Class FrmMain
                         Case "06"
                             N1 = 0
                             For j = 1 To 15
-                                N1 = N1 + GKYUKYU((2 * 2 * j) - 1)
+                                N1 = N1 + GKYUKYU((4 * j) - 1)
                             Next
                             N2 = CStr(N1)
                             If N2 = "0" Then
@@ -404,7 +404,7 @@ Partial Public Class FrmMain
                         Case "07"
                             N1 = 0
                             For j = 1 To 15
-                                N1 = N1 + GKYUKYU((2 * 2 * j))
+                                N1 = N1 + GKYUKYU((4 * j))
                             Next
                             N2 = CStr(N1)
                             If N2 = "0" Then

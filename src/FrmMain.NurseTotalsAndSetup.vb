@@ -12,20 +12,20 @@ Partial Public Class FrmMain
         Dim colTotal(70), colExcept(70) As Single
         Dim sngTotal As Single
         Dim sa() As String
-        Dim i, c1, r1, i1, i2 As Integer
+        Dim i, intRows, intCols, i1, i2 As Integer
         '
-        '列件数取得
-        c1 = DataGridView1.RowCount
-        r1 = DataGridView1.ColumnCount
-        If c1 <= 1 Or r1 <= 1 Then
+        '行件数・列件数取得
+        intRows = DataGridView1.RowCount
+        intCols = DataGridView1.ColumnCount
+        If intRows <= 1 Or intCols <= 1 Then
             Exit Sub
         End If
         '
-        For i = 2 To c1 - 2 Step 2
+        For i = 2 To intRows - 2 Step 2
             For i1 = 1 To 70
                 colTotal(i1) = 0
             Next i1
-            For i1 = 5 To r1 - 1
+            For i1 = 5 To intCols - 1
                 If i1 >= 5 And i1 <= 35 Then
                     '前の行のデータ
                     colStr(1) = DataGridView1.Item(i1, i).Value & vbCrLf
@@ -285,7 +285,7 @@ Partial Public Class FrmMain
                     'データセットに名前を付ける
                     Dim dataSet As New DataSet()
                     Dim row As DataRow
-                    Dim hensuu As DataTable
+                    Dim dTable As DataTable
                     tableName = "M_WARD"
                     Select Case gstrDBCtg
                         Case "00"
@@ -302,9 +302,9 @@ Partial Public Class FrmMain
                     adapter.Fill(dataSet, tableName)
                     '
                     '内容を取り出す
-                    hensuu = dataSet.Tables("M_WARD")
-                    For i = 0 To hensuu.Rows.Count - 1
-                        row = hensuu.Rows(i)
+                    dTable = dataSet.Tables("M_WARD")
+                    For i = 0 To dTable.Rows.Count - 1
+                        row = dTable.Rows(i)
                         sa(1) = row.Item("Ward_Code").ToString
                         sa(2) = row.Item("Ward_NameK").ToString
                         ComboBox1.Items.Add(sa(1))
@@ -327,7 +327,7 @@ Partial Public Class FrmMain
         Dim strPath1 As String
         Dim sr As System.IO.StreamReader
         Dim sa(10) As String
-        Dim sVersion As String
+        Dim strFolders As String
         Dim intPoint As Integer
         Dim sa2() As String
         Dim i As Integer
@@ -338,22 +338,22 @@ Partial Public Class FrmMain
         bufZ = My.Application.Info.DirectoryPath
         fileName = "ParamRoot.dat"
         strPath1 = bufZ & "\" & fileName
-        'ソフトウェアのバージョン
-        sVersion = ""
+        'データベースのフォルダ（１行目）
+        strFolders = ""
         sa(1) = ""
         i = 1
         sr = New System.IO.StreamReader(strPath1, System.Text.Encoding.Default)
         '
         Do While (sr.Peek() <> -1)
             If i = 1 Then
-                sVersion = sr.ReadLine()
+                strFolders = sr.ReadLine()
             Else
                 sa(1) = sa(1) & sr.ReadLine() & vbCrLf
             End If
             i = i + 1
         Loop
         sr.Close()
-        sa2 = Split(sVersion, ",")
+        sa2 = Split(strFolders, ",")
         gstrKintaiMASTER = sa2(0)
         gstrKintaiTRANS = sa2(1)
         Select Case gstrDBCtg
@@ -396,13 +396,13 @@ Partial Public Class FrmMain
     ' 印刷
     '
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
-        Dim c1, r1 As Integer
+        Dim intRows, intCols As Integer
         '
         '行件数取得
-        c1 = DataGridView1.RowCount
+        intRows = DataGridView1.RowCount
         '列件数取得
-        r1 = DataGridView1.ColumnCount
-        If c1 <= 1 Or r1 <= 1 Then
+        intCols = DataGridView1.ColumnCount
+        If intRows <= 1 Or intCols <= 1 Then
             Exit Sub
         End If
         'プリンターオプション
@@ -412,12 +412,12 @@ Partial Public Class FrmMain
         If gstrPrintMode = "NG" Then
             Exit Sub
         End If
-        If Len(gstrPriterName) <= 2 Then
+        If Len(gstrPrinterName) <= 2 Then
             MsgBox("プリンターを選択して下さい。")
             Exit Sub
         End If
         '
-        PrintDocument1.PrinterSettings.PrinterName = gstrPriterName
+        PrintDocument1.PrinterSettings.PrinterName = gstrPrinterName
         Dim paperKind1 As System.Drawing.Printing.PaperKind = System.Drawing.Printing.PaperKind.A4
         PrintDocument1.DefaultPageSettings.Landscape = True
         curPageNumber = 1

@@ -23,7 +23,7 @@ Partial Public Class FrmMain
         ' Slot 10 collects the whole printable text, one comma-joined line per printed row. Slots
         ' 1 to 3 are scratch fields.
         Dim strField(10) As String
-        Dim strShisyutu() As String
+        Dim strParts() As String
 
 
         intRow = DataGridView1.RowCount
@@ -55,8 +55,8 @@ Partial Public Class FrmMain
                                 ' Day cells 5 to 35 may hold several lines separated by CR.
                                 ' Element 0 of the split is the first line of the cell.
                                 strField(2) = DataGridView1.Item(intCol, intRow).Value & Chr(13) & Chr(10)
-                                strShisyutu = strField(2).Split(Chr(13))
-                                strField(3) = strField(3) & strShisyutu(0) & ","
+                                strParts = strField(2).Split(Chr(13))
+                                strField(3) = strField(3) & strParts(0) & ","
                             End If
                     End Select
                 Next
@@ -78,8 +78,8 @@ Partial Public Class FrmMain
                                 ' one-line cell. Elements after the first start with LF, which is
                                 ' removed before drawing.
                                 strField(2) = DataGridView1.Item(intCol, intRow).Value & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Chr(13) & Chr(10)
-                                strShisyutu = strField(2).Split(Chr(13))
-                                strField(3) = strField(3) & strShisyutu(1) & ","
+                                strParts = strField(2).Split(Chr(13))
+                                strField(3) = strField(3) & strParts(1) & ","
                             End If
                     End Select
                 Next
@@ -97,8 +97,8 @@ Partial Public Class FrmMain
                                     If intCol <= 44 Then
                                         strField(2) = DataGridView1.Item(intCol, intRow).Value & ""
 
-                                        strShisyutu = strField(2).Split(Chr(13))
-                                        strField(3) = strField(3) & strShisyutu(0) & ","
+                                        strParts = strField(2).Split(Chr(13))
+                                        strField(3) = strField(3) & strParts(0) & ","
                                     End If
                             End Select
                         Next
@@ -116,8 +116,8 @@ Partial Public Class FrmMain
         font2 = New Font("ＭＳ ゴシック", 12 * 25.4! / 72)    ' 12 pt（ワールド座標は mm）
         brush1 = Brushes.Black
 
-        Dim intArry(3) As Integer
-        Dim intArry1(3) As Integer
+        Dim intStRow(3) As Integer
+        Dim intEdRow(3) As Integer
 
 
         ' From here on, all coordinates are in millimetres on the A4 landscape page.
@@ -157,38 +157,38 @@ Partial Public Class FrmMain
 
         Select Case intGouSu
             Case Is <= 35
-                intArry(1) = 0
-                intArry1(1) = intGouSu - 1
-                intArry(2) = 0
-                intArry1(2) = 0
-                intArry(3) = 0
-                intArry1(3) = 0
+                intStRow(1) = 0
+                intEdRow(1) = intGouSu - 1
+                intStRow(2) = 0
+                intEdRow(2) = 0
+                intStRow(3) = 0
+                intEdRow(3) = 0
             Case 36 To 67
-                intArry(1) = 0
-                intArry1(1) = 34
-                intArry(2) = 35
-                intArry1(2) = intGouSu - 1
-                intArry(3) = 0
-                intArry1(3) = 0
+                intStRow(1) = 0
+                intEdRow(1) = 34
+                intStRow(2) = 35
+                intEdRow(2) = intGouSu - 1
+                intStRow(3) = 0
+                intEdRow(3) = 0
             Case Else
-                intArry(1) = 0
-                intArry1(1) = 34
-                intArry(2) = 35
-                intArry1(2) = 66
-                intArry(3) = 67
-                intArry1(3) = intGouSu - 1
+                intStRow(1) = 0
+                intEdRow(1) = 34
+                intStRow(2) = 35
+                intEdRow(2) = 66
+                intStRow(3) = 67
+                intEdRow(3) = intGouSu - 1
 
-                If intArry1(3) >= 100 Then
-                    intArry1(3) = 98
+                If intEdRow(3) >= 100 Then
+                    intEdRow(3) = 98
                 End If
         End Select
 
         If curPageNumber = 1 Then
 
-            For intRow = intArry(1) To intArry1(1)
+            For intRow = intStRow(1) To intEdRow(1)
                 intY = 21 + 5 * (intRow)
                 g.DrawLine(pen1, 6, intY - 1, 283, intY - 1)
-                strShisyutu = Split(stArray(intRow), ",")
+                strParts = Split(stArray(intRow), ",")
 
                 ' Field 0 is 22 mm wide, fields 1–33 are 6 mm and fields 34–41 are 7 mm. Field 41
                 ' therefore starts at x = 28 + 32×6 + 8×7 = 276. Each line must have at least 42
@@ -207,7 +207,7 @@ Partial Public Class FrmMain
                     End Select
                     ' Any CR or LF left over from the cell split is removed so that each field
                     ' draws on one line.
-                    strField(2) = Replace(strShisyutu(intCol), Chr(13), "")
+                    strField(2) = Replace(strParts(intCol), Chr(13), "")
                     strField(2) = Replace(strField(2), Chr(10), "")
                     strField(2) = Replace(strField(2), Chr(13) & Chr(10), "")
                     g.DrawString(strField(2), font1, Brushes.Black, intX, intY)
@@ -220,7 +220,7 @@ Partial Public Class FrmMain
             Next
 
             g.DrawLine(pen1, 6, intY + 4, 283, intY + 4)
-            If intArry1(2) = 0 Then
+            If intEdRow(2) = 0 Then
                 e.HasMorePages = False
             Else
                 e.HasMorePages = True
@@ -232,7 +232,7 @@ Partial Public Class FrmMain
             For intRow = 0 To 1
                 intY = 21 + 5 * (intRow)
                 g.DrawLine(pen1, 6, intY - 1, 283, intY - 1)
-                strShisyutu = Split(stArray(intRow), ",")
+                strParts = Split(stArray(intRow), ",")
 
                 For intCol = 0 To 41
 
@@ -246,7 +246,7 @@ Partial Public Class FrmMain
                         Case Else
                             intX = intX + 6
                     End Select
-                    strField(2) = Replace(strShisyutu(intCol), Chr(13), "")
+                    strField(2) = Replace(strParts(intCol), Chr(13), "")
                     strField(2) = Replace(strField(2), Chr(10), "")
                     strField(2) = Replace(strField(2), Chr(13) & Chr(10), "")
                     g.DrawString(strField(2), font1, Brushes.Black, intX, intY)
@@ -257,13 +257,13 @@ Partial Public Class FrmMain
             Next
 
 
-            For intRow = intArry(2) To intArry1(2)
+            For intRow = intStRow(2) To intEdRow(2)
 
                 ' The +2 places the first line of this page's range just below the two repeated
                 ' header lines.
-                intY = 21 + 5 * (intRow - intArry(2) + 2)
+                intY = 21 + 5 * (intRow - intStRow(2) + 2)
                 g.DrawLine(pen1, 6, intY - 1, 283, intY - 1)
-                strShisyutu = Split(stArray(intRow), ",")
+                strParts = Split(stArray(intRow), ",")
 
                 For intCol = 0 To 41
 
@@ -277,7 +277,7 @@ Partial Public Class FrmMain
                         Case Else
                             intX = intX + 6
                     End Select
-                    strField(2) = Replace(strShisyutu(intCol), Chr(13), "")
+                    strField(2) = Replace(strParts(intCol), Chr(13), "")
                     strField(2) = Replace(strField(2), Chr(10), "")
                     strField(2) = Replace(strField(2), Chr(13) & Chr(10), "")
                     g.DrawString(strField(2), font1, Brushes.Black, intX, intY)
@@ -288,7 +288,7 @@ Partial Public Class FrmMain
             Next
 
             g.DrawLine(pen1, 6, intY + 4, 283, intY + 4)
-            If intArry1(3) = 0 Then
+            If intEdRow(3) = 0 Then
                 e.HasMorePages = False
             Else
                 e.HasMorePages = True
@@ -298,7 +298,7 @@ Partial Public Class FrmMain
             For intRow = 0 To 1
                 intY = 21 + 5 * (intRow)
                 g.DrawLine(pen1, 6, intY - 1, 283, intY - 1)
-                strShisyutu = Split(stArray(intRow), ",")
+                strParts = Split(stArray(intRow), ",")
 
                 For intCol = 0 To 41
 
@@ -312,7 +312,7 @@ Partial Public Class FrmMain
                         Case Else
                             intX = intX + 6
                     End Select
-                    strField(2) = Replace(strShisyutu(intCol), Chr(13), "")
+                    strField(2) = Replace(strParts(intCol), Chr(13), "")
                     strField(2) = Replace(strField(2), Chr(10), "")
                     strField(2) = Replace(strField(2), Chr(13) & Chr(10), "")
                     g.DrawString(strField(2), font1, Brushes.Black, intX, intY)
@@ -322,11 +322,11 @@ Partial Public Class FrmMain
                 g.DrawLine(pen1, intX + 7, intY - 1, intX + 7, intY + 4)
             Next
 
-            For intRow = intArry(3) To intArry1(3)
+            For intRow = intStRow(3) To intEdRow(3)
 
-                intY = 21 + 5 * (intRow - intArry(3) + 2)
+                intY = 21 + 5 * (intRow - intStRow(3) + 2)
                 g.DrawLine(pen1, 6, intY - 1, 283, intY - 1)
-                strShisyutu = Split(stArray(intRow), ",")
+                strParts = Split(stArray(intRow), ",")
 
                 For intCol = 0 To 41
 
@@ -340,7 +340,7 @@ Partial Public Class FrmMain
                         Case Else
                             intX = intX + 6
                     End Select
-                    strField(2) = Replace(strShisyutu(intCol), Chr(13), "")
+                    strField(2) = Replace(strParts(intCol), Chr(13), "")
                     strField(2) = Replace(strField(2), Chr(10), "")
                     strField(2) = Replace(strField(2), Chr(13) & Chr(10), "")
                     g.DrawString(strField(2), font1, Brushes.Black, intX, intY)
@@ -369,7 +369,7 @@ Partial Public Class FrmMain
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim intCol, intRow, intRows, intCols As Integer
         Dim strField(10) As String
-        Dim strShisyutu() As String
+        Dim strParts() As String
 
         '内容を作成します
         intRows = DataGridView1.RowCount
@@ -441,8 +441,8 @@ Partial Public Class FrmMain
                     For intCol = 0 To DataGridView1.ColumnCount - 1
                         If intCol <= 44 Then
                             strField(2) = DataGridView1.Item(intCol, intRow).Value & ""
-                            strShisyutu = strField(2).Split(Chr(13))
-                            strField(3) = strField(3) & strShisyutu(0) & ","
+                            strParts = strField(2).Split(Chr(13))
+                            strField(3) = strField(3) & strParts(0) & ","
                         End If
                     Next
                     strField(10) = strField(10) & strField(3) & Chr(13) & Chr(10)
@@ -473,7 +473,7 @@ Partial Public Class FrmMain
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
         Dim intCol, intRow, intRows, intCols As Integer
         Dim strField(10) As String
-        Dim strShisyutu() As String
+        Dim strParts() As String
 
         '内容を作成します
         intRows = DataGridView1.RowCount
@@ -548,8 +548,8 @@ Partial Public Class FrmMain
                         If strField(2) = "予" Then
                             strField(2) = ""
                         End If
-                        strShisyutu = strField(2).Split(Chr(13))
-                        strField(3) = strField(3) & strShisyutu(0) & ","
+                        strParts = strField(2).Split(Chr(13))
+                        strField(3) = strField(3) & strParts(0) & ","
                     End If
                     If 5 <= intCol And intCol <= 35 Then
                         strField(2) = DataGridView1.Item(intCol, intRow).Value & ""
@@ -559,8 +559,8 @@ Partial Public Class FrmMain
                         If Len(strField(4)) >= 1 Then
                             strField(2) = strField(4)
                         End If
-                        strShisyutu = strField(2).Split(Chr(13))
-                        strField(3) = strField(3) & strShisyutu(0) & ","
+                        strParts = strField(2).Split(Chr(13))
+                        strField(3) = strField(3) & strParts(0) & ","
                     End If
                 Next
                 strField(10) = strField(10) & strField(3) & Chr(13) & Chr(10)
@@ -581,8 +581,8 @@ Partial Public Class FrmMain
             strField(3) = ""
             For intCol = 0 To DataGridView1.ColumnCount - 1
                 strField(2) = DataGridView1.Item(intCol, intRow).Value & ""
-                strShisyutu = strField(2).Split(Chr(13))
-                strField(3) = strField(3) & strShisyutu(0) & ","
+                strParts = strField(2).Split(Chr(13))
+                strField(3) = strField(3) & strParts(0) & ","
             Next
             strField(10) = strField(10) & strField(3) & Chr(13) & Chr(10)
         Next
@@ -621,13 +621,13 @@ Partial Public Class FrmMain
         End If
 
         ' A printer name of two characters or fewer is treated as no printer chosen.
-        If Len(gstrPriterName) <= 2 Then
+        If Len(gstrPrinterName) <= 2 Then
             MsgBox("プリンターを選択して下さい。")
             Exit Sub
         End If
 
 
-        PrintDocument2.PrinterSettings.PrinterName = gstrPriterName
+        PrintDocument2.PrinterSettings.PrinterName = gstrPrinterName
 
         Dim PaperA4Kind As PaperKind
 

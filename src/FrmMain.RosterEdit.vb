@@ -57,7 +57,7 @@ Partial Public Class FrmMain
         Dim strKey As String
         Dim WrkArray(20) As String
         Dim SQLstr As String
-        Dim Max As Integer
+        Dim intCol As Integer
         Dim i As Integer
         Dim StrWork As String
         Dim StrCrtYMD As String
@@ -92,9 +92,9 @@ Partial Public Class FrmMain
             ' Columns 5 to 35 are the 31 day columns. Row 1 supplies each column's item (休暇区分) and
             ' the current row supplies the cell text, so months shorter than 31 days still write
             ' all 31 segments.
-            For Max = 5 To 35
-                WrkArray(1) = .Item(Max, 1).Value       '休暇区分
-                WrkArray(2) = .Item(Max, gCurrentRowNo).Value & ""  '時間
+            For intCol = 5 To 35
+                WrkArray(1) = .Item(intCol, 1).Value       '休暇区分
+                WrkArray(2) = .Item(intCol, gCurrentRowNo).Value & ""  '時間
 
                 ' Every day column adds one segment "item]]value[_[_[", even for empty days, so
                 ' KintaiData always holds 31 segments in column order. For example, item "A" with

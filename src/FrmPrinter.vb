@@ -5,7 +5,7 @@ Public Class FrmPrinter
 
         'OK 以外で閉じたときはキャンセル
         gstrPrintMode = "NG"
-        gstrPriterName = ""
+        gstrPrinterName = ""
         For Each strPrinter In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             ComboBox1.Items.Add(strPrinter)
         Next
@@ -15,7 +15,7 @@ Public Class FrmPrinter
 
     'OK
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        gstrPriterName = ComboBox1.Text & ""
+        gstrPrinterName = ComboBox1.Text & ""
         gstrPrintMode = "OK"
         Me.Close()
     End Sub

@@ -14,7 +14,7 @@ Module Module1
     Public gCurrentColNo As Integer
     '印刷（"NG"：キャンセル）とプリンター名
     Public gstrPrintMode As String
-    Public gstrPriterName As String
+    Public gstrPrinterName As String
 
     '******************************************************
     '   左から n 文字
